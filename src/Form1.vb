@@ -10,7 +10,7 @@ Public Class Form1
     Private fileName(200) As String
     Private kyouseiCloseFlag As Integer
     Private appPath As String
-    Private iniFile As String = "ini\textFV.cfg"
+    Private iniFile As String = System.IO.Path.Combine("ini", "textFV.cfg")
     Private defsFolder As String = "folder"
     Private option_closeConfirm As Integer = 1
     Private option_kanni_hensyuu As Integer = 0

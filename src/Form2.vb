@@ -1,7 +1,7 @@
 Public Class Form2
     'オプション画面
     'iniファイル名
-    Dim iniFile As String = "ini\textFV.cfg"
+    Dim iniFile As String = System.IO.Path.Combine("ini", "textFV.cfg")
 
 
     Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
