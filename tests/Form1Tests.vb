@@ -11,6 +11,7 @@ Public Class Form1Tests
     Implements IDisposable
 
     Private ReadOnly dir As String = Path.Combine(Application.StartupPath, "t" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly settingsFile As String = Path.Combine(dir, "ini", "textFV.cfg")
     Private ReadOnly oldDir As String = Environment.CurrentDirectory
     Private ReadOnly answers As New Queue(Of Action(Of Form))
     Private ReadOnly dialogs As New List(Of Form)
@@ -35,25 +36,24 @@ Public Class Form1Tests
     End Sub
 
     Private Sub WriteSettings(root As String, closeConfirm As Integer, edit As Integer)
-        File.WriteAllLines(Path.Combine(dir, "ini", "textFV.cfg"), {root, closeConfirm.ToString(), edit.ToString()})
+        File.WriteAllLines(settingsFile, {root, closeConfirm.ToString(), edit.ToString()})
     End Sub
 
     Private Function Settings() As String()
-        Return File.ReadAllLines(Path.Combine(dir, "ini", "textFV.cfg"))
+        Return File.ReadAllLines(settingsFile)
     End Function
 
-    Private Function Open(Optional closeConfirm As Integer = 0, Optional edit As Integer = 0) As Form1
+    Private Sub Open(Optional closeConfirm As Integer = 0, Optional edit As Integer = 0)
         WriteSettings(dir, closeConfirm, edit)
-        Return Show()
-    End Function
+        Show()
+    End Sub
 
-    Private Function Show() As Form1
+    Private Sub Show()
         watcher.Start()
         form = New Form1()
         form.Show()
         Application.DoEvents()
-        Return form
-    End Function
+    End Sub
 
     Private Sub Watch(sender As Object, e As EventArgs) Handles watcher.Tick
         For Each dlg As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Not dialogs.Contains(f)).ToList()
@@ -67,8 +67,7 @@ Public Class Form1Tests
     End Sub
 
     Private Function Node(ParamArray names As String()) As TreeNode
-        Dim nodes As TreeNodeCollection = form.TreeView1.Nodes
-        Dim found As TreeNode = nodes(0)
+        Dim found As TreeNode = form.TreeView1.Nodes(0)
         For Each name As String In names
             found = found.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = name)
         Next
