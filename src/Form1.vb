@@ -14,6 +14,7 @@ Public Class Form1
     Private defsFolder As String = "folder"
     Private option_closeConfirm As Integer = 1
     Private option_kanni_hensyuu As Integer = 0
+    Private fileEncoding As System.Text.Encoding
 
 Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     appPath = Application.StartupPath
@@ -38,13 +39,13 @@ Public Function initProcess() As Integer
         sw.WriteLine(option_kanni_hensyuu)
         sw.Close()
     End If
-    Dim sr As New System.IO.StreamReader(iniFile)
+    Using sr As New System.IO.StreamReader(iniFile)
 
-    TextBox_dir.Text = sr.ReadLine()
-    ' CInt throws if the line is missing or not numeric.
-    option_closeConfirm = CInt(sr.ReadLine())
-    option_kanni_hensyuu = CInt(sr.ReadLine())
-    sr.Close()
+        TextBox_dir.Text = sr.ReadLine()
+        ' CInt throws if the line is missing or not numeric; Using still closes the file.
+        option_closeConfirm = CInt(sr.ReadLine())
+        option_kanni_hensyuu = CInt(sr.ReadLine())
+    End Using
 
     If (option_kanni_hensyuu = 1) Then
         GroupBox2.Visible = True
@@ -80,6 +81,9 @@ Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal 
         TextBox_time.Text = dt.ToString()
         Dim bytes As Byte() = File.ReadAllBytes(selectedFile)
         Dim enc As System.Text.Encoding = GetCode(bytes)
+        ' GetCode gives Nothing when it cannot tell; the text is then shown in the system's encoding.
+        If enc Is Nothing Then enc = System.Text.Encoding.Default
+        fileEncoding = enc
         RichTextBox1.Text = enc.GetString(bytes)
         RichTextBox1.BackColor = Color.White
         TextBox6.Text = enc.ToString()
@@ -87,10 +91,7 @@ Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal 
 End Sub
 
 Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-    ' The disk path is appPath joined with the node path, and the root node's text is only the
-    ' folder's last name, so this matches the disk only when the root folder sits directly under
-    ' the startup folder.
-    subFolderName = appPath & "\" & e.Node.FullPath
+    subFolderName = e.Node.Tag
 
     ListView1.Items.Clear()
     RichTextBox1.BackColor = Color.LightGray
@@ -109,12 +110,14 @@ Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As Syst
 End Sub
 
 ''' <summary>
-''' Adds a node for sFolder and recursively for every subfolder. A folder that cannot be listed
-''' stays in the tree as a red node with the error text as its tooltip and no children.
+''' Adds a node for sFolder, with the folder's path as its Tag, and recursively for every
+''' subfolder. A folder that cannot be listed stays in the tree as a red node with the error text
+''' as its tooltip and no children.
 ''' </summary>
 Public Sub AddNode(ByVal Nodes As TreeNodeCollection, ByVal sFolder As String)
     'ルートノードの取得（ここで表示する）
     Dim thisNode As TreeNode = Nodes.Add(System.IO.Path.GetFileName(sFolder))
+    thisNode.Tag = sFolder
 
     Try
         'サブ（子）ノードの追加
@@ -420,9 +423,18 @@ Private Sub Button_save_Click(sender As System.Object, e As System.EventArgs) Ha
         Return
     End If
     Dim selectedFile As String = subFolderName & "\" & ListView1.SelectedItems.Item(0).Text & ".txt"
-    ' A StreamWriter given only a path writes UTF-8 without a BOM, whatever encoding GetCode found
-    ' on load. WriteLine also puts a line break after the last line.
-    Dim sw As New System.IO.StreamWriter(selectedFile)
+    ' A file read as Shift_JIS, EUC-JP, JIS or UTF-16 is written back in that encoding, with no BOM
+    ' added (one read from the file is still in the text); the rest are written as UTF-8 without a
+    ' BOM. WriteLine also puts a line break after the last line.
+    Dim sw As System.IO.StreamWriter
+    Select Case fileEncoding.CodePage
+        Case 932, 51932, 50220
+            sw = New System.IO.StreamWriter(selectedFile, False, fileEncoding)
+        Case 1200
+            sw = New System.IO.StreamWriter(selectedFile, False, New System.Text.UnicodeEncoding(False, False))
+        Case Else
+            sw = New System.IO.StreamWriter(selectedFile)
+    End Select
     Dim loopLine As String
     For Each loopLine In RichTextBox1.Lines
         sw.WriteLine(loopLine)

@@ -128,11 +128,24 @@ Public Class Form1Tests
         Assert.Equal({"note", "sjis"}, form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(t) t))
         form.TreeView1.SelectedNode = Node("b")
         Assert.Equal(0, form.ListView1.Items.Count)
+
+        ' A root folder that does not sit directly under the startup folder.
+        form.Dispose()
+        WriteSettings(Path.Combine(dir, "a"), 0, 0)
+        Show()
+        form.TreeView1.SelectedNode = form.TreeView1.Nodes(0)
+        Assert.Equal(2, form.ListView1.Items.Count)
     End Sub
 
     <Fact>
     Public Sub SelectingAFileShowsItsDecodedTextAndDetails()
+        Dim unknown As Byte() = {&H63, &H61, &H66, &HE9}
+        File.WriteAllBytes(Path.Combine(dir, "b", "latin1.txt"), unknown)
         Open()
+        SelectFile("b", "latin1")
+        Assert.Equal(Encoding.Default.GetString(unknown), form.RichTextBox1.Text)
+        Assert.Equal(Encoding.Default.ToString(), form.TextBox6.Text)
+
         SelectFile("a", "sjis")
         Assert.Equal("日本語のテキスト", form.RichTextBox1.Text)
         Assert.Equal(Path.GetFileName(dir) & "\a", form.TextBox4.Text)
@@ -178,7 +191,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub EditSavesTheTextAsUtf8AndCancelReturnsToReadOnly()
+    Public Sub EditSavesTheTextInItsEncodingAndCancelReturnsToReadOnly()
         Open(edit:=1)
         Assert.True(form.GroupBox2.Visible)
         SelectFile("a", "sjis")
@@ -187,7 +200,7 @@ Public Class Form1Tests
         form.RichTextBox1.Text = "編集済み" & vbLf & "2行目"
         form.Button_save.PerformClick()
         Dim saved As String = Path.Combine(dir, "a", "sjis.txt")
-        Assert.Equal("編集済み" & Environment.NewLine & "2行目" & Environment.NewLine, File.ReadAllText(saved, New UTF8Encoding(False)))
+        Assert.Equal("編集済み" & Environment.NewLine & "2行目" & Environment.NewLine, File.ReadAllText(saved, Encoding.GetEncoding(932)))
         Assert.Equal(File.GetLastWriteTime(saved).ToString(), form.TextBox_time.Text)
         Assert.True(form.RichTextBox1.ReadOnly)
 
