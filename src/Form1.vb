@@ -180,7 +180,7 @@ Public Shared Function GetCode(ByVal bytes As Byte()) As System.Text.Encoding
         ' matches. A zero in the last position cannot match.
         If c1 <= 6 OrElse c1 = 127 OrElse c1 = 255 Then
             isb1 = True
-            If c1 = CByte(0) AndAlso i < len - 1 AndAlso bytes(i + 1) <= 127 Then
+            If c1 = 0 AndAlso i < len - 1 AndAlso bytes(i + 1) <= 127 Then
                 Return System.Text.Encoding.Unicode
             End If
         End If
@@ -197,7 +197,7 @@ Public Shared Function GetCode(ByVal bytes As Byte()) As System.Text.Encoding
         c1 = bytes(i)
         ' ESC (27) counts as non-ASCII so that ISO-2022-JP text, which is otherwise 7-bit, is not
         ' reported as ASCII. An empty array stays ASCII.
-        If c1 = 27 OrElse CByte(128) <= c1 Then
+        If c1 = 27 OrElse 128 <= c1 Then
             isAscii = False
             Exit For
         End If
@@ -271,7 +271,7 @@ Public Shared Function GetCode(ByVal bytes As Byte()) As System.Text.Encoding
             If (&H40 <= c2 AndAlso c2 <= &H7E) OrElse (&H80 <= c2 AndAlso c2 <= &HFC) Then
                 cntSJIS += 2
                 ' Changing the loop variable inside For makes the next pass skip the trail byte.
-                i += CInt(1)
+                i += 1
             End If
         End If
     Next
@@ -285,18 +285,18 @@ Public Shared Function GetCode(ByVal bytes As Byte()) As System.Text.Encoding
         ' 0x8E starts a half-width katakana pair, whose second byte is limited to 0xA1-0xDF.
         If ((&HA1 <= c1 AndAlso c1 <= &HFE) AndAlso _
             (&HA1 <= c2 AndAlso c2 <= &HFE)) OrElse _
-           (c1 = CByte(&H8E) AndAlso (&HA1 <= c2 AndAlso c2 <= &HDF)) Then
+           (c1 = &H8E AndAlso (&HA1 <= c2 AndAlso c2 <= &HDF)) Then
             '2Byte文字
             cntEUC += 2
-            i += CInt(1)
+            i += 1
         ElseIf i < len - 2 Then
             c3 = bytes(i + 2)
-            If c1 = CByte(&H8F) AndAlso _
+            If c1 = &H8F AndAlso _
                     (&HA1 <= c2 AndAlso c2 <= &HFE) AndAlso _
                     (&HA1 <= c3 AndAlso c3 <= &HFE) Then
                 '3Byte文字
                 cntEUC += 3
-                i += CInt(2)
+                i += 2
             End If
         End If
     Next
@@ -312,7 +312,7 @@ Public Shared Function GetCode(ByVal bytes As Byte()) As System.Text.Encoding
            (&H80 <= c2 AndAlso c2 <= &HBF) Then
             '2Byte文字
             cntUTF8 += 2
-            i += CInt(1)
+            i += 1
         ElseIf i < len - 2 Then
             c3 = bytes(i + 2)
             If (&HE0 <= c1 AndAlso c1 <= &HEF) AndAlso _
@@ -320,7 +320,7 @@ Public Shared Function GetCode(ByVal bytes As Byte()) As System.Text.Encoding
                (&H80 <= c3 AndAlso c3 <= &HBF) Then
                 '3Byte文字
                 cntUTF8 += 3
-                i += CInt(2)
+                i += 2
             End If
         End If
     Next
